@@ -120,23 +120,16 @@ Public Class MainFormTests
         Return main.tmrSyncTimeout.Enabled
     End Function
 
-    <Fact>
-    Public Sub EveryNHoursAsksForASyncAtTheNthChangeOfHour()
+    'From 10:20 the hour changes to 11, then 12: every 2 hours and at hour 12 both ask at the second.
+    <Theory>
+    <InlineData(1, 2, 0)>
+    <InlineData(2, 1, 12)>
+    Public Sub ScheduledSyncIsAskedOnlyAtItsChangeOfHour(ByVal mode As Integer, ByVal everyHours As Integer, ByVal atHour As Integer)
         MoveClockTo(NextTime(10, 20, 0))
         UseSettings(UnopenablePort)
-        Settings.mode_auto_sync = 1
-        Settings.every_hour_set = 2
-        Forms.mainFrm.Show()
-        Assert.False(SyncAskedAtChangeOfHour(Forms.mainFrm))
-        Assert.True(SyncAskedAtChangeOfHour(Forms.mainFrm))
-    End Sub
-
-    <Fact>
-    Public Sub AtHourAsksForASyncOnlyWhenTheHourTurnsToTheSetOne()
-        MoveClockTo(NextTime(10, 20, 0))
-        UseSettings(UnopenablePort)
-        Settings.mode_auto_sync = 2
-        Settings.spec_time_h_set = 12
+        Settings.mode_auto_sync = mode
+        Settings.every_hour_set = everyHours
+        Settings.spec_time_h_set = atHour
         Forms.mainFrm.Show()
         Assert.False(SyncAskedAtChangeOfHour(Forms.mainFrm))
         Assert.True(SyncAskedAtChangeOfHour(Forms.mainFrm))
