@@ -148,8 +148,9 @@ Public Class mainFrm
             months_new = Mid(dateGps, 3, 2)
             years_new = Mid(dateGps, 5, 2)
 
-            ' Until both a time and a date have been received, the fields are empty and the
-            ' conversion throws, so the Catch path runs and any pending sync request is cleared.
+            ' Until both a time and a date have been received, the tick ends here and a pending
+            ' sync waits for a later tick, or for the timeout.
+            If timeGps = "" Or dateGps = "" Then Exit Sub
             Dim new_datetime As Date = UTC_To_Local_time(days_new, months_new, years_new, hours_new, minutes_new, seconds_new)
             view_date_time(new_datetime)
 
@@ -185,9 +186,8 @@ Public Class mainFrm
 
     Private Function UTC_To_Local_time(ByRef day_set As String, ByRef month_set As String, ByRef year_set As String, ByRef hours_set As String, ByRef minutes_set As String, ByRef seconds_set As String)
 
-        ' The text is built as day/month/two-digit-year and converted using the current culture,
-        ' so the result depends on that culture reading this order.
-        Dim new_date As Date = Date.SpecifyKind(day_set & "/" & month_set & "/" & year_set & " " & hours_set & ":" & minutes_set & ":" & seconds_set, DateTimeKind.Utc)
+        ' The text is built as day/month/two-digit-year and read in that order, whatever the culture.
+        Dim new_date As Date = Date.SpecifyKind(Date.ParseExact(day_set & "/" & month_set & "/" & year_set & " " & hours_set & ":" & minutes_set & ":" & seconds_set, "dd/MM/yy HH:mm:ss", Globalization.CultureInfo.InvariantCulture), DateTimeKind.Utc)
         new_date = Date.SpecifyKind(new_date.ToLocalTime, DateTimeKind.Local)
         Return new_date
 
@@ -247,6 +247,10 @@ Public Class mainFrm
                 .StopBits = IO.Ports.StopBits.One
                 .ReadBufferSize = 10000
             End With
+
+            ' A time and date read before the port was opened again may be hours old.
+            timeGps = String.Empty
+            dateGps = String.Empty
 
             serial.Open()
 

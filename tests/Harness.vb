@@ -145,6 +145,7 @@ Public MustInherit Class FormTest
     Implements IDisposable
 
     Protected ReadOnly SystemClock As New StringWriter
+    Private ReadOnly culture As CultureInfo = CultureInfo.CurrentCulture
 
     Protected Sub New()
         Console.SetOut(SystemClock)
@@ -155,6 +156,7 @@ Public MustInherit Class FormTest
             form.Close()
             form.Dispose()
         Next
+        CultureInfo.CurrentCulture = culture
     End Sub
 
 End Class

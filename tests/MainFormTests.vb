@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports System.Reflection
 
 Public Class MainFormTests
@@ -31,6 +32,7 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub GpsReadingShowsLocalGpsTimeFixAndSatellites()
+        CultureInfo.CurrentCulture = New CultureInfo("en-US") 'reads month/day/year
         Using line As New ReceiverLine()
             UseSettings(line.Port)
             Dim main As GPSTSYNC.mainFrm = Forms.mainFrm
@@ -80,6 +82,17 @@ Public Class MainFormTests
             Assert.True(WaitFor(Function() main.txtLastResult.Text.EndsWith(" Time sync OK!")))
             Assert.True(WaitFor(Function() line.Closed))
             Assert.Equal("IDLE", main.ConGpsStateView.Text)
+        End Using
+        'Opened again, the port first gives a time without a date: the sync waits for a date read
+        'since then.
+        Using line As New ReceiverLine()
+            line.Sentences = FixSentences.Remove(FixSentences.IndexOf("$GPRMC"))
+            Forms.mainFrm.btnSyncNow.PerformClick()
+            WaitFor(Function() line.Closed, 3)
+            Assert.False(line.Closed)
+            line.Sentences = FixSentences
+            Assert.True(WaitFor(Function() line.Closed))
+            Assert.Equal(5, SystemClock.ToString().Split(CChar(vbLf)).Length)
         End Using
     End Sub
 

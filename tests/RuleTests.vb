@@ -23,7 +23,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub TickBeforeADateHasComeEndsInErrorAndClearsThePendingSync()
+    Public Sub PendingSyncWaitsUntilADateHasCome()
         MoveClockTo(NextTime(10, 20, 0))
         Using line As New ReceiverLine()
             UseSettings(line.Port)
@@ -31,11 +31,11 @@ Public Class RuleTests
             Dim main As GPSTSYNC.mainFrm = Forms.mainFrm
             main.Show()
             main.btnSyncNow.PerformClick()
-            Assert.True(WaitFor(Function() main.txtLastResult.Text.EndsWith(" Error change time!")))
-            Assert.False(main.tmrSyncTimeout.Enabled)
+            WaitFor(Function() False, 3)
+            Assert.EndsWith(" Program start", main.txtLastResult.Text)
+            Assert.True(main.tmrSyncTimeout.Enabled)
             line.Sentences = FixSentences
-            Assert.True(WaitFor(Function() main.ConGpsStateView.Text = "FIX OK"))
-            Assert.Empty(SystemClock.ToString())
+            Assert.True(WaitFor(Function() main.txtLastResult.Text.EndsWith(" Time sync OK!")))
         End Using
     End Sub
 
