@@ -25,14 +25,14 @@ Public Class mainFrm
     Private last_hour As Byte
     Private count_hours As Byte
 
-    Private Sub Form1_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub mainFrm_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Hidden during Load, the window would be shown again when Load ends.
         If My.Settings.minimize_at_startup = True Then
             btnMinimize.PerformClick()
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub mainFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Seconds and minutes are converted to milliseconds, e.g. 5 s gives 5000 and 2 min gives
         ' 120000. A setting of 0 gives an interval the timer rejects.
         tmrDataUpdate.Interval = Convert.ToInt32(My.Settings.read_gps_time * 1000)
@@ -69,7 +69,7 @@ Public Class mainFrm
     End Sub
 
 
-    Private Sub Form1_Close(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub mainFrm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         close_gps_com()
 
@@ -209,7 +209,7 @@ Public Class mainFrm
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSyncNow.Click
+    Private Sub btnSyncNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSyncNow.Click
 
         sync_date_time_cmd()
 
